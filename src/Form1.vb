@@ -169,12 +169,12 @@ Public Class Form1
                 stemp = Directory.GetDirectories(sfolder)
                 Dim i As Integer
                 For i = 0 To stemp.Length - 1
-                    If sfolder.EndsWith("\") Then
+                    If sfolder.EndsWith(Path.DirectorySeparatorChar) Then
                         sfolder = sfolder.Substring(0, sfolder.Length - 1)
                     End If
-                    ' The child path is rebuilt as the parent plus "\name". A trailing backslash
-                    ' is dropped first, so "C:\" and "\music" give "C:\music".
-                    getfiles(sfolder & stemp(i).Substring(stemp(i).LastIndexOf("\")))
+                    ' The child path is rebuilt as the parent plus separator and name. A trailing
+                    ' separator is dropped first, so "C:\" and "\music" give "C:\music".
+                    getfiles(sfolder & stemp(i).Substring(stemp(i).LastIndexOf(Path.DirectorySeparatorChar)))
                 Next
             End If
         Catch
@@ -236,8 +236,8 @@ Public Class Form1
 
         If ListBox1.SelectedItem Is Nothing Then Return
         ' Default name for the save dialog. Example: "C:\mid\song.kar" gives "song.rtf".
-        savefile = ListBox1.SelectedItem.substring(ListBox1.SelectedItem.lastindexof("\") + 1, _
-                    ListBox1.SelectedItem.lastindexof(".") - ListBox1.SelectedItem.lastindexof("\") - 1) & ".rtf"
+        savefile = ListBox1.SelectedItem.substring(ListBox1.SelectedItem.lastindexof(Path.DirectorySeparatorChar) + 1, _
+                    ListBox1.SelectedItem.lastindexof(".") - ListBox1.SelectedItem.lastindexof(Path.DirectorySeparatorChar) - 1) & ".rtf"
         ListBox1.Enabled = False
         ListBox1.Refresh()
         midfile = CStr(ListBox1.SelectedItem)
@@ -259,7 +259,7 @@ Public Class Form1
         'Locate MIDI file
         OpenFileDialog1.Filter = "MIDI Files (*.mid)|*.mid|Karaoke Files (*.kar)|*.kar"
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
-            savefile = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1, OpenFileDialog1.FileName.LastIndexOf(".") - OpenFileDialog1.FileName.LastIndexOf("\") - 1) & ".rtf"
+            savefile = OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf(Path.DirectorySeparatorChar) + 1, OpenFileDialog1.FileName.LastIndexOf(".") - OpenFileDialog1.FileName.LastIndexOf(Path.DirectorySeparatorChar) - 1) & ".rtf"
             Me.Update()
             midfile = OpenFileDialog1.FileName
             reread()
@@ -368,9 +368,9 @@ Public Class Form1
 
         'and then save in a textbox
         If saveAll Then
-            ' Keeps the leading backslash so it can be appended to allFolder. Example:
+            ' Keeps the leading separator so it can be appended to allFolder. Example:
             ' "C:\mid\song.kar" becomes "\song.txt".
-            Dim savefile As String = midfile.Substring(midfile.LastIndexOf("\"))
+            Dim savefile As String = midfile.Substring(midfile.LastIndexOf(Path.DirectorySeparatorChar))
             savefile = savefile.Substring(0, savefile.LastIndexOf(".")) + ".txt"
 
             Dim sw As StreamWriter = New StreamWriter(allFolder + savefile)
