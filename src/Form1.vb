@@ -264,7 +264,7 @@ Public Class Form1
             midfile = OpenFileDialog1.FileName
             reread()
 
-            If richTextBoxEx1.Text = "" Then
+            If richTextBoxEx1.Text.Trim() = "" Then
                 StatusBar1.Text = "No lyrics found in " & midfile
             Else
                 StatusBar1.Text = "Lyrics in " & midfile & " ready to edit, to print and to save to file."
