@@ -10,31 +10,41 @@ Namespace RTBExVB
         Inherits RichTextBox
 
         ' Kept between the pages of one print job, released by FormatRangeDone.
-        Private m_format As StringFormat
+        Private m_brush As SolidBrush
 
         ''' <summary>
-        ''' Draws the text from charFrom up to charTo into the page's margin bounds, stopping after
-        ''' the last whole line that fits, or only measures it when measureOnly is True. Returns
-        ''' the index of the first character not printed.
+        ''' Draws the text from charFrom up to charTo into the page's margin bounds line by line,
+        ''' wrapping long lines, and stops before the first line that does not fit whole; with
+        ''' measureOnly True it only measures. Returns the index of the first character not printed.
         ''' </summary>
         Public Function FormatRange(ByVal measureOnly As Boolean, ByVal e As PrintPageEventArgs, ByVal charFrom As Integer, ByVal charTo As Integer) As Integer
-            If m_format Is Nothing Then m_format = New StringFormat(StringFormatFlags.LineLimit)
-            Dim bounds As RectangleF = e.MarginBounds
-            Dim range As String = Text.Substring(charFrom, Math.Min(charTo, Text.Length) - charFrom)
-            Dim fitted, lines As Integer
-            e.Graphics.MeasureString(range, Font, bounds.Size, m_format, fitted, lines)
-            If Not measureOnly Then
-                Using brush As New SolidBrush(ForeColor)
-                    e.Graphics.DrawString(range.Substring(0, fitted), Font, brush, bounds, m_format)
-                End Using
-            End If
-            Return charFrom + fitted
+            If m_brush Is Nothing Then m_brush = New SolidBrush(ForeColor)
+            ' Points, in which measuring and drawing agree; MarginBounds is in hundredths of an inch.
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            Dim m As Rectangle = e.MarginBounds
+            Dim bounds As New RectangleF(m.Left * 0.72F, m.Top * 0.72F, m.Width * 0.72F, m.Height * 0.72F)
+            Dim y As Single = bounds.Top
+            Dim pos As Integer = charFrom
+            Do While pos < charTo
+                ' A line runs to its line feed, which is printed with it.
+                Dim lineEnd As Integer = Text.IndexOf(ControlChars.Lf, pos, charTo - pos) + 1
+                If lineEnd = 0 Then lineEnd = charTo
+                Dim line As String = Text.Substring(pos, lineEnd - pos).TrimEnd(ControlChars.Cr, ControlChars.Lf)
+                Dim height As Single = Math.Max(Font.GetHeight(e.Graphics), e.Graphics.MeasureString(line, Font, bounds.Width).Height)
+                If y + height > bounds.Bottom Then Exit Do
+                If Not measureOnly Then
+                    e.Graphics.DrawString(line, Font, m_brush, New RectangleF(bounds.Left, y, bounds.Width, bounds.Bottom - y))
+                End If
+                y += height
+                pos = lineEnd
+            Loop
+            Return pos
         End Function
 
         ''' <summary>Releases what FormatRange kept between pages.</summary>
         Public Sub FormatRangeDone()
-            If m_format IsNot Nothing Then m_format.Dispose()
-            m_format = Nothing
+            If m_brush IsNot Nothing Then m_brush.Dispose()
+            m_brush = Nothing
         End Sub
 
     End Class
