@@ -278,7 +278,8 @@ Public Class Form1Tests
         form.LargerToolStripMenuItem.PerformClick()
         Dim f As Single = CSng(Field("f"))
         Dim about = CType(Answering(AddressOf form.AboutToolStripMenuItem.PerformClick, "OK")(0), About)
-        Assert.Contains(Application.ProductVersion, about.LabelVersion.Text)
+        ' Mono's Application.ProductVersion, with no entry assembly under the runner, is that of the calling assembly.
+        Assert.Equal("Version " & GetType(Form1).Assembly.GetCustomAttribute(Of AssemblyInformationalVersionAttribute)().InformationalVersion, about.LabelVersion.Text)
         Assert.Equal(Field("copyright"), about.LabelCopyright.Text)
         Assert.Equal("support@lyricstools.example", about.LinkLabelMail.Text)
         Assert.Equal(Field("hp"), about.LinkLabelHomepage.Text)
