@@ -350,15 +350,15 @@ Public Class Form1
         'Now separate into lines, trim lines, and put together again
         Dim s As String = c.ToString()
         Dim ara As String()
-        ara = s.Split(CType(ControlChars.Cr, Char))
+        ara = s.Split(CType(ControlChars.Lf, Char))
         Dim idx As Integer
         For idx = 0 To ara.Length - 1
-            ara(idx).TrimEnd(CType(ControlChars.Lf, Char))
-            ara(idx).TrimEnd(CType(ControlChars.Cr, Char))
-            ara(idx).TrimEnd(" "c)
-            ara(idx).TrimEnd("-"c)
-            ara(idx).TrimStart("-"c)
-            ara(idx).TrimStart(ControlChars.NullChar)
+            ara(idx) = ara(idx).TrimEnd(CType(ControlChars.Lf, Char))
+            ara(idx) = ara(idx).TrimEnd(CType(ControlChars.Cr, Char))
+            ara(idx) = ara(idx).TrimEnd(" "c)
+            ara(idx) = ara(idx).TrimEnd("-"c)
+            ara(idx) = ara(idx).TrimStart("-"c)
+            ara(idx) = ara(idx).TrimStart(ControlChars.NullChar)
         Next
 
         Dim c2 As String = String.Empty

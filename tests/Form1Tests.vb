@@ -167,7 +167,7 @@ Public Class Form1Tests
         Assert.Equal(" Lo ve" & vbLf, Lyrics())
         form.CheckBox4.Checked = True
         Assert.False(form.CheckBox3.Checked)
-        Assert.Equal("- Lo- ve" & vbLf, Lyrics())
+        Assert.Equal(" Lo- ve" & vbLf, Lyrics())
         form.CheckBox3.Checked = True
         Assert.False(form.CheckBox4.Checked)
     End Sub
@@ -190,8 +190,8 @@ Public Class Form1Tests
         OpenFolder(True)
         form.FolderBrowserDialog1.SelectedPath = dir
         Answering(AddressOf form.SaveLyricsInAllFilesToolStripMenuItem.PerformClick, "OK")
-        Assert.Equal(vbLf & "first" & vbLf & "song" & vbCrLf, IO.File.ReadAllText(Path.Combine(dir, "one.txt")))
-        Assert.Equal(vbLf & "second" & vbCrLf, IO.File.ReadAllText(Path.Combine(dir, "two.txt")))
+        Assert.Equal(vbCrLf & "first" & vbCrLf & "song" & vbCrLf, IO.File.ReadAllText(Path.Combine(dir, "one.txt")))
+        Assert.Equal(vbCrLf & "second" & vbCrLf, IO.File.ReadAllText(Path.Combine(dir, "two.txt")))
     End Sub
 
     <Fact>
@@ -227,7 +227,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub SelectedTextSettingsSetFontAndColour()
         OpenFile(WriteMidi("a.mid", Nothing, "coloured"))
-        form.richTextBoxEx1.Select(1, 4)
+        form.richTextBoxEx1.Select(form.richTextBoxEx1.Text.IndexOf("colo"), 4)
         form.FontDialog1.Font = New Font("DejaVu Serif", 20)
         form.FontDialog1.Color = Color.Red
         Answering(AddressOf form.SelectedTextSettingsToolStripMenuItem.PerformClick, "OK")
