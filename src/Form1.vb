@@ -304,15 +304,20 @@ Public Class Form1
         ' checks below can always read its last character.
         c.Append(System.Convert.ToChar(10)) '\n
 
-        'j starts at 3 to skip metamessage name (2 bytes) and size of lyrics (1 byte)
+        'j starts after metamessage name (2 bytes) and size of lyrics (variable length, 1 byte below 128)
         'A \ or / in lyrics indicates a new line, character ^ is for extended ascii extentions
         For i = 0 To bi.Length - 3
             'Is this a start of a MIDI message ?
             If (CheckBox1.Checked And bi(i) = 255 And (bi(i + 1) > 0 And bi(i + 1) < 7)) _
                 Or (Not CheckBox1.Checked And bi(i) = 255 And bi(i + 1) = 5) Then
 
-                'Start array index j at 3 (skip 2 bytes name, 1 byte lenght)
-                For j = i + 3 To i + 3 + bi(i + 2) - 1 'upper limit = byte at lyrics length location
+                'Start array index j after the 2 bytes name and the up to 4 size bytes, all but the last above 127
+                Dim start As Integer = i + 2, size As Integer = 0
+                Do
+                    size = size * 128 + (bi(start) And 127)
+                    start += 1
+                Loop While bi(start - 1) > 127 And start < Math.Min(i + 6, bi.Length)
+                For j = start To Math.Min(start + size - 1, bi.Length - 1) 'upper limit = lyrics size, or the end of a cut file
                     ' > is dropped, ^ and bytes above 128 become a space, and / or < give one line
                     ' feed.
                     If Chr(bi(j)) = ">" Then
@@ -331,8 +336,8 @@ Public Class Form1
                         ' when the event starts with a space or the text already ends in one.
                         ' Example: events "lo" and "ve" become "lo ve" with CheckBox3 or "lo- ve"
                         ' with CheckBox4.
-                        If CheckBox3.Checked And j = i + 3 And Chr(bi(j)) <> " " And Not c(c.Length - 1) = " " Then c.Append(" ") 'insert blank as syllable delimeter
-                        If CheckBox4.Checked And j = i + 3 And Chr(bi(j)) <> " " And Not c(c.Length - 1) = " " Then c.Append("- ") 'insert hyphen AND blank as syllable delimeters
+                        If CheckBox3.Checked And j = start And Chr(bi(j)) <> " " And Not c(c.Length - 1) = " " Then c.Append(" ") 'insert blank as syllable delimeter
+                        If CheckBox4.Checked And j = start And Chr(bi(j)) <> " " And Not c(c.Length - 1) = " " Then c.Append("- ") 'insert hyphen AND blank as syllable delimeters
 
                         If CheckBox2.Checked Then
                             'make all lyrics lower case

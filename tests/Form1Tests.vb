@@ -119,6 +119,13 @@ Public Class Form1Tests
         Dim plain As String = WriteMidi("plain.mid", "Title")
         OpenFile(plain)
         Assert.Equal("No lyrics found in " & plain, form.StatusBar1.Text)
+
+        ' A file cut short inside its last lyric event gives what is there.
+        Dim cut As String = WriteMidi("cut.kar", Nothing, "Sing/", "along")
+        Dim bytes As Byte() = IO.File.ReadAllBytes(cut)
+        IO.File.WriteAllBytes(cut, bytes.Take(bytes.Length - 6).ToArray())
+        OpenFile(cut)
+        Assert.Equal("Sing" & vbLf & "alo" & vbLf, Lyrics())
     End Sub
 
     <Fact>
