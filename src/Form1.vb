@@ -452,7 +452,7 @@ Public Class Form1
         PageSetupDialog1.ShowDialog()
     End Sub
 
-    Private Sub PrintLyricsToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintLyricsToolStripMenuItem.Click
+    Private Sub PrintLyricsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintLyricsToolStripMenuItem.Click
         Try
             PrintDocument1.Print()
         Catch
@@ -559,25 +559,25 @@ Public Class Form1
     ''' Each view item sets f = step_f ^ index, the same value Form1_Load rebuilds from the saved
     ''' index.
     ''' </summary>
-    Private Sub MenuItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NormalToolStripMenuItem.Click
+    Private Sub NormalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NormalToolStripMenuItem.Click
         f = 1
         mainScale(f, 0)
 
     End Sub
 
-    Private Sub MenuItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargeToolStripMenuItem.Click
+    Private Sub LargeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargeToolStripMenuItem.Click
         f = 1 * step_f
         mainScale(f, 1)
 
     End Sub
 
-    Private Sub MenuItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargerToolStripMenuItem.Click
+    Private Sub LargerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargerToolStripMenuItem.Click
         f = 1 * step_f * step_f
         mainScale(f, 2)
 
     End Sub
 
-    Private Sub MenuItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargestToolStripMenuItem.Click
+    Private Sub LargestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargestToolStripMenuItem.Click
         f = 1 * step_f * step_f * step_f
         mainScale(f, 3)
 
