@@ -121,7 +121,7 @@ Public Class Form1
         Dim mypath As String
         FolderBrowserDialog1.ShowNewFolderButton = False
         FolderBrowserDialog1.ShowDialog()
-        mypath = CStr(FolderBrowserDialog1.SelectedPath)
+        mypath = FolderBrowserDialog1.SelectedPath
         If mypath = "" Then Return
         If System.Windows.Forms.MessageBox.Show("Include Subfolders ?", "User choice", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             subdirs = True
@@ -355,11 +355,11 @@ Public Class Form1
         'Now separate into lines, trim lines, and put together again
         Dim s As String = c.ToString()
         Dim ara As String()
-        ara = s.Split(CType(ControlChars.Lf, Char))
+        ara = s.Split(ControlChars.Lf)
         Dim idx As Integer
         For idx = 0 To ara.Length - 1
-            ara(idx) = ara(idx).TrimEnd(CType(ControlChars.Lf, Char))
-            ara(idx) = ara(idx).TrimEnd(CType(ControlChars.Cr, Char))
+            ara(idx) = ara(idx).TrimEnd(ControlChars.Lf)
+            ara(idx) = ara(idx).TrimEnd(ControlChars.Cr)
             ara(idx) = ara(idx).TrimEnd(" "c)
             ara(idx) = ara(idx).TrimEnd("-"c)
             ara(idx) = ara(idx).TrimStart("-"c)
@@ -469,8 +469,8 @@ Public Class Form1
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' in case there's more than one page, print as many times as needed to fill up the page with text
-        m_nFirstCharOnPage = richTextBoxEx1.FormatRange(False, e, m_nFirstCharOnPage, CType(Me.richTextBoxEx1, System.Windows.Forms.RichTextBox).TextLength)
-        If m_nFirstCharOnPage < CType(Me.richTextBoxEx1, System.Windows.Forms.RichTextBox).TextLength Then
+        m_nFirstCharOnPage = richTextBoxEx1.FormatRange(False, e, m_nFirstCharOnPage, richTextBoxEx1.TextLength)
+        If m_nFirstCharOnPage < richTextBoxEx1.TextLength Then
             e.HasMorePages = True
             Return
         End If
@@ -623,9 +623,9 @@ Public Class Form1
             Dim fontsize As Single = ctrl.Font.Size
             Dim b As Boolean = ctrl.Font.Bold
             If b Then
-                ctrl.Font = New Font(fontname, CSng(f * fontsize), FontStyle.Bold)
+                ctrl.Font = New Font(fontname, f * fontsize, FontStyle.Bold)
             Else
-                ctrl.Font = New Font(fontname, CSng(f * fontsize))
+                ctrl.Font = New Font(fontname, f * fontsize)
             End If
         Next
         'set location on screen:
