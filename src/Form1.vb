@@ -302,7 +302,7 @@ Public Class Form1
         Dim c As New StringBuilder
         ' Besides starting the text with a line feed, this keeps c non-empty, so the delimiter
         ' checks below can always read its last character.
-        c.Append(System.Convert.ToChar(10)) '\n
+        c.Append(ControlChars.Lf)
 
         'j starts after metamessage name (2 bytes) and size of lyrics (variable length, 1 byte below 128)
         'A \ or / in lyrics indicates a new line, character ^ is for extended ascii extentions
@@ -325,11 +325,11 @@ Public Class Form1
                     ElseIf Chr(bi(j)) = "^" Or bi(j) > 128 Then
                         c.Append(" ")
                     ElseIf Chr(bi(j)) = "/" Or Chr(bi(j)) = "<" Then
-                        c.Append(System.Convert.ToChar(10)) 'new line
+                        c.Append(ControlChars.Lf) 'new line
                     ElseIf Chr(bi(j)) = "\" Then
                         ' A backslash gives two line feeds, leaving a blank line between verses.
-                        c.Append(System.Convert.ToChar(10))
-                        c.Append(System.Convert.ToChar(10))
+                        c.Append(ControlChars.Lf)
+                        c.Append(ControlChars.Lf)
                     Else
 
                         ' Delimiters go only before the first byte of an event. They are skipped
