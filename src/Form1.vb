@@ -596,11 +596,11 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' sze is the view index saved for the next start. The parameter f shadows the field f.
+    ''' viewIndex is saved for the next start. The parameter f shadows the field f.
     ''' </summary>
-    Private Sub mainScale(ByVal f As Single, ByVal sze As Integer)
+    Private Sub mainScale(ByVal f As Single, ByVal viewIndex As Integer)
         Dim sw As StreamWriter = New StreamWriter(userFileName, False)
-        sw.Write(sze)
+        sw.Write(viewIndex)
         sw.Close()
 
         ' s is taken relative to the current width, so each call lands at f times the original
